@@ -160,7 +160,8 @@ Public Class FRM_Main
 #Region "Received-Data"
 
     ''' <summary>
-    ''' Runs on a worker thread, so text reaches the UI only through Invoke. Chunks pile up until
+    ''' Runs on a worker thread, so text reaches the UI only through BeginInvoke, which does not wait
+    ''' for the UI thread, so closing the port while a reply arrives cannot deadlock. Chunks pile up until
     ''' one ends with a line feed. The reply then goes wherever lastCommand points, so a reply that
     ''' arrives after a newer command was sent lands in the newer command's field.
     ''' </summary>
@@ -198,11 +199,11 @@ Public Class FRM_Main
                     myControl = Nothing
                     ' Replies to SET_ and CMD_ commands, and anything else unmatched, go to the
                     ' status label. It is a ToolStripStatusLabel, not a Control, so the form's
-                    ' Invoke is used instead.
-                    Me.Invoke(setTextMethod, LBL_Message, receivedBytes)
+                    ' BeginInvoke is used instead.
+                    Me.BeginInvoke(setTextMethod, LBL_Message, receivedBytes)
             End Select
             If myControl IsNot Nothing Then
-                myControl.Invoke(setTextMethod, myControl, receivedBytes)
+                myControl.BeginInvoke(setTextMethod, myControl, receivedBytes)
             End If
 
             'Reset string
