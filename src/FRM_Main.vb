@@ -241,8 +241,8 @@ Public Class FRM_Main
         If CMB_Port.SelectedItem <> "" Then
             ' PortName can only be changed while the port is closed, so the close above must come
             ' first.
-            SerialPort1.PortName = CMB_Port.SelectedItem
             Try
+                SerialPort1.PortName = CMB_Port.SelectedItem
                 SerialPort1.Open()
                 For Each control As Control In Me.Controls
                     If Not TypeOf control Is ComboBox Then
